@@ -229,13 +229,6 @@ Public Module _console_key_info_mapping
                                                            {nil, nil, nil, nil, nil, nil, nil, nil}, _
                                                            {nil, nil, nil, nil, nil, nil, nil, nil}, _
                                                            {nil, nil, nil, nil, nil, nil, nil, nil}, _
-                                                           {nil, nil, nil, nil, nil, nil, nil, nil}, _
-                                                           {nil, nil, nil, nil, nil, nil, nil, nil}, _
-                                                           {nil, nil, nil, nil, nil, nil, nil, nil}, _
-                                                           {nil, nil, nil, nil, nil, nil, nil, nil}, _
-                                                           {nil, nil, nil, nil, nil, nil, nil, nil}, _
-                                                           {nil, nil, nil, nil, nil, nil, nil, nil}, _
-                                                           {nil, nil, nil, nil, nil, nil, nil, nil}, _
                                                            {";", ";", ";", ":", ";", ":", ":", ":"}, _
                                                            {"=", "=", "=", "+", "=", "+", "+", "+"}, _
                                                            {",", ",", ",", "<", ",", "<", "<", "<"}, _

@@ -6,7 +6,7 @@ Public Class fixed_stack_wrapper(Of T,_MAX_SIZE As Template._int64)
     ''' Capacity is set by the _MAX_SIZE type argument, so wrappers of different capacities are
     ''' distinct types.
     ''' </summary>
-    Private s As fixed_stack(Of T,_MAX_SIZE)
+    Private s As New fixed_stack(Of T,_MAX_SIZE)
     ''' <summary>
     ''' Returns the element on top of the stack.
     ''' </summary>
