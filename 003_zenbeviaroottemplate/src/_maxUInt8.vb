@@ -1,6 +1,6 @@
 Public Class _maxUInt8 : Inherits _int64
     Protected Overrides Function at() As Long
         ' 255 equals Byte.MaxValue, the largest unsigned 8-bit value, held as Long.
-        Return 255
+        Return Byte.MaxValue
     End Function
 End Class
