@@ -18,8 +18,8 @@ Public Module _listener
     End Sub
 
     <Runtime.CompilerServices.Extension()> Public Function active(i As TcpListener) As Boolean
-        ' Nothing becomes False as a Boolean, so a missing listener reads as not listening.
-        If i Is Nothing Then Return Nothing
+        ' A missing listener reads as not listening.
+        If i Is Nothing Then Return False
         Return act.get_bind(i).Invoke
     End Function
 
