@@ -7,7 +7,7 @@ public static class priority_activity
 {
     public static void Main(string[] args)
     {
-        string priorityValue = null;
+        string priorityValue;
         // Only the first argument is read; any further arguments are ignored, and with none the
         // priority falls back to Idle.
         if (_array.isemptyarray(args))
