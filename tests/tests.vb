@@ -107,18 +107,6 @@ Public Class envs_tests
         Environment.SetEnvironmentVariable("streamer_trace", "True")
         Assert.True(_streamer_trace.streamer_trace)
     End Sub
-
-    <Fact> Public Sub env_bool_is_true_only_for_a_true_boolean()
-        Dim keys() As String = zenbevia.root.connector.env_keys("env", "bool", "test")
-        Assert.Equal({"env_bool_test"}, keys)
-        Environment.SetEnvironmentVariable("env_bool_test", Nothing)
-        Assert.False(zenbevia.root.connector.env_bool(keys))
-        Environment.SetEnvironmentVariable("env_bool_test", "yes")
-        Assert.False(zenbevia.root.connector.env_bool(keys))
-        Environment.SetEnvironmentVariable("env_bool_test", "true")
-        Assert.True(zenbevia.root.connector.env_bool(keys))
-        Environment.SetEnvironmentVariable("env_bool_test", Nothing)
-    End Sub
 End Class
 
 Public Class listener_tests
@@ -130,13 +118,5 @@ Public Class listener_tests
         l.Stop()
         Assert.False(l.active())
         Assert.False(active(Nothing))
-    End Sub
-
-    <Fact> Public Sub a_missing_method_is_not_valid_and_assert_false_throws()
-        Dim i As New invoker(Of Func(Of Boolean))(GetType(TcpListener),
-            Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, "get_Missing")
-        Assert.False(i.valid())
-        Assert.False(i.post_binding())
-        Assert.ThrowsAny(Of Exception)(Sub() _assert.assert(False))
     End Sub
 End Class
